@@ -53,6 +53,22 @@ Public Class FrmExcel
 
     Private Declare Function SetFocus Lib "user32.dll" (ByVal hwnd As Integer) As Integer
 
+    Public Sub New()
+        InitializeComponent()
+        If GetType(Form).GetEvent("DpiChanged") IsNot Nothing Then JoinDpiHandlers()
+    End Sub
+
+    ''' <summary>
+    ''' The DPI events are joined only where Form has them; Mono's has none, and naming them in
+    ''' the constructor would keep the form from being created there.
+    ''' </summary>
+    <Runtime.CompilerServices.MethodImpl(Runtime.CompilerServices.MethodImplOptions.NoInlining)>
+    Private Sub JoinDpiHandlers()
+        AddHandler DpiChanged, AddressOf FrmExcel_DpiChanged
+        AddHandler DpiChangedAfterParent, AddressOf FrmExcel_DpiChangedAfterParent
+        AddHandler DpiChangedBeforeParent, AddressOf FrmExcel_DpiChangedBeforeParent
+    End Sub
+
     Private Sub FrmExcel_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         dpivalue = dpicalc(Me, 100)
         ProgressBar1.Size = New Size((466 * dpiX / 96), (5 * dpiY / 96))
@@ -75,21 +91,21 @@ Public Class FrmExcel
         listBoxStartCount = 0
     End Sub
 
-    Private Sub FrmExcel_DpiChanged(sender As Object, e As DpiChangedEventArgs) Handles Me.DpiChanged
+    Private Sub FrmExcel_DpiChanged(sender As Object, e As DpiChangedEventArgs)
         dpivalue = dpicalc(Me, 100)
         ToolStripStatusLabel1.Size = New Size(290 * dpiX / 96, 19 * dpiY / 96)
         ToolStripStatusLabel2.Size = New Size(174 * dpiX / 96, 19 * dpiY / 96)
         ListBox1.Size = New Size(309 * CDbl(dpiX / 96), 156 * CDbl(dpiY / 96))
     End Sub
 
-    Private Sub FrmExcel_DpiChangedAfterParent(sender As Object, e As EventArgs) Handles Me.DpiChangedAfterParent
+    Private Sub FrmExcel_DpiChangedAfterParent(sender As Object, e As EventArgs)
         dpivalue = dpicalc(Me, 100)
         ToolStripStatusLabel1.Size = New Size(290 * dpiX / 96, 19 * dpiY / 96)
         ToolStripStatusLabel2.Size = New Size(174 * dpiX / 96, 19 * dpiY / 96)
         ListBox1.Size = New Size(309 * CDbl(dpiX / 96), 156 * CDbl(dpiY / 96))
     End Sub
 
-    Private Sub FrmExcel_DpiChangedBeforeParent(sender As Object, e As EventArgs) Handles Me.DpiChangedBeforeParent
+    Private Sub FrmExcel_DpiChangedBeforeParent(sender As Object, e As EventArgs)
         dpivalue = dpicalc(Me, 100)
         ToolStripStatusLabel1.Size = New Size(290 * dpiX / 96, 19 * dpiY / 96)
         ToolStripStatusLabel2.Size = New Size(174 * dpiX / 96, 19 * dpiY / 96)
@@ -855,7 +871,7 @@ Public Class FrmExcel
             MessageBox.Show($"이러한 형식의 값은 이동이 불가능합니다.", caption:="통계쟁이", buttons:=MessageBoxButtons.OK, icon:=MessageBoxIcon.Error)
             Exit Sub
         End If
-        If MainForm.tOperator <> Operators.Digit Then
+        If MainForm.tOperator <> OperatorType.OperatorNothing Then
             MainForm.InputNumber(CStr(0.0#))
             ' Mid is 1-based and the prefix "통계 결과 : " is 8 characters long. So position 8 still
             ' holds the space before the number, while lblResult_MouseDown starts at 9 to get the

@@ -8,7 +8,7 @@ Public Class FrmPrivacy
         Try
             ' Runs synchronously in Load, so the dialog waits for the download; any failure jumps
             ' to the saved copy.
-            Dim privacy = CType(getSrc("https://docs.example/download/privacy.txt"), String)
+            Dim privacy = CType(getSrc(My.Settings.PrivacyUrl), String)
             ' Kept so later failed loads still show the last downloaded text.
             My.Settings.TermsOfUse = privacy
             PrivacyTextBox.Text = privacy

@@ -53,7 +53,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub rbtnDEC_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub rbtnDEC_CheckedChanged(sender As Object, e As EventArgs) Handles rbtnDEC.CheckedChanged
         If DirectCast(sender, RadioButton).Checked Then
             btnNum0.Enabled = True
             btnNum1.Enabled = True
@@ -80,7 +80,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub rbtnOCT_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub rbtnOCT_CheckedChanged(sender As Object, e As EventArgs) Handles rbtnOCT.CheckedChanged
         If DirectCast(sender, RadioButton).Checked Then
             btnNum0.Enabled = True
             btnNum1.Enabled = True
@@ -107,7 +107,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub rbtnHEX_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub rbtnHEX_CheckedChanged(sender As Object, e As EventArgs) Handles rbtnHEX.CheckedChanged
         If DirectCast(sender, RadioButton).Checked Then
             btnNum0.Enabled = True
             btnNum1.Enabled = True
@@ -145,7 +145,7 @@ Partial Public Class MainForm
             ' moves into Old. After a result, Old is cleared instead.
             If State = StateType.StateInOperator Or State = StateType.StateResult Then
                 If State = StateType.StateInOperator Then
-                    State = StateType.StateNothing
+                    State = StateType.StateInValue
                     OldPointPos = CurPointPos
                     OldValue = CurValue
                     fOldValue = fCurValue
@@ -358,6 +358,7 @@ Partial Public Class MainForm
                 MakeStringFromDouble = CLng(Replace(tmpStr, ".", vbNullString))
             Else
                 PointPos = 0
+                MakeStringFromDouble = CLng(tmpStr)
             End If
         Catch e As Exception
         End Try

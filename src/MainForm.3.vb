@@ -7,8 +7,6 @@ Imports System.Runtime.InteropServices
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
-    Private Declare Function SetFocus Lib "user32.dll" Alias "SetFocus" (ByVal hwnd As Integer) As Integer
-
     Private Sub btnEval_Click(sender As Object, e As EventArgs) Handles btnEval.Click
         Try
             If State = StateType.StateInError Then Exit Sub

@@ -21,7 +21,7 @@ Partial Public Class MainForm
         btnMRead.Enabled = lblMemory.Text = "M"
 
         ' A pending operation is completed before the state moves on to the operator.
-        If State = StateType.StateInOperand AndAlso tOperator <> OperatorType.None Then
+        If State = StateType.StateInValue AndAlso tOperator <> OperatorType.OperatorNothing Then
             Calculate()
         End If
         State = StateType.StateInOperator
@@ -35,7 +35,7 @@ Partial Public Class MainForm
     Private Sub btnMRead_Click(sender As Object, e As EventArgs) Handles btnMRead.Click
         ' With an operator pending, starts a new operand before replacing it with the memory
         ' value.
-        If tOperator <> OperatorType.None Then
+        If tOperator <> OperatorType.OperatorNothing Then
             InputNumber(0)
             fCurValue = fMValue
             ApplyDouble()
@@ -68,7 +68,7 @@ Partial Public Class MainForm
         lblMemory.Text = IIf(fMValue <> 0, "M", "")
         btnMRead.Enabled = lblMemory.Text = "M"
 
-        If State = StateType.StateInOperand AndAlso tOperator <> OperatorType.None Then
+        If State = StateType.StateInValue AndAlso tOperator <> OperatorType.OperatorNothing Then
             Calculate()
         End If
         State = StateType.StateInOperator
@@ -108,7 +108,7 @@ Partial Public Class MainForm
         End If
     End Sub
     Private Sub txtResult_DragDrop(sender As Object, e As DragEventArgs) Handles txtResult.DragDrop
-        If tOperator <> OperatorType.None Then
+        If tOperator <> OperatorType.OperatorNothing Then
             Try
                 Dim imported As String = e.Data.GetData(DataFormats.Text).ToString
                 ' Strips tabs, line breaks, double quotes, ", " pairs, percent signs and degree
@@ -270,7 +270,7 @@ Partial Public Class MainForm
     Private Sub btnPi_Click(sender As Object, e As EventArgs) Handles btnPi.Click
         ' With an operand pending after an operator, π becomes that operand and the operation runs
         ' at once.
-        If State = StateType.StateInOperand AndAlso tOperator <> OperatorType.None Then
+        If State = StateType.StateInValue AndAlso tOperator <> OperatorType.OperatorNothing Then
             fCurValue = Math.PI
             ApplyDouble()
             Calculate()
@@ -372,7 +372,7 @@ Partial Public Class MainForm
         ' form.
         ClearSystemInfo()
     End Sub
-    Private Sub MainForm_DpiChanged(sender As Object, e As DpiChangedEventArgs) Handles Me.DpiChanged
+    Private Sub MainForm_DpiChanged(sender As Object, e As DpiChangedEventArgs)
         MenuStrip1.ImageScalingSize = New Size(MenuStrip1.ImageScalingSize.Width * dpiX / 96, MenuStrip1.ImageScalingSize.Height * dpiY / 96)
         If 일반용ToolStripMenuItem.Checked = True Then
             dpivalue = GUIEffects.dpicalc(Me, 100)

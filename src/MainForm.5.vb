@@ -10,7 +10,7 @@ Partial Public Class MainForm
     ''' The menu image size is scaled from its current value rather than from a fixed base, so the
     ''' result depends on the size it had before this call.
     ''' </summary>
-    Private Sub MainForm_DpiChangedAfterParent(sender As Object, e As EventArgs) Handles Me.DpiChangedAfterParent
+    Private Sub MainForm_DpiChangedAfterParent(sender As Object, e As EventArgs)
         'setting scaling size for menustrip
         MenuStrip1.ImageScalingSize = New Drawing.Size((MenuStrip1.ImageScalingSize.Width * dpiX) / 96, (MenuStrip1.ImageScalingSize.Height * dpiY) / 96)
         'check standard mode 
@@ -43,7 +43,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub MainForm_DpiChangedBeforeParent(sender As Object, e As EventArgs) Handles Me.DpiChangedBeforeParent
+    Private Sub MainForm_DpiChangedBeforeParent(sender As Object, e As EventArgs)
         'setting scaling size for menustrip
         MenuStrip1.ImageScalingSize = New Drawing.Size((MenuStrip1.ImageScalingSize.Width * dpiX) / 96, (MenuStrip1.ImageScalingSize.Height * dpiY) / 96)
         'check standard mode 

@@ -86,10 +86,22 @@ Partial Public Class MainForm
 
     Public Sub New()
         InitializeComponent()
+        If GetType(Form).GetEvent("DpiChanged") IsNot Nothing Then JoinDpiHandlers()
+    End Sub
+
+    ''' <summary>
+    ''' Mono's Form has no DPI events, and a form whose constructor names them cannot be created
+    ''' there, so they are joined here, and only where Form has them.
+    ''' </summary>
+    <Runtime.CompilerServices.MethodImpl(Runtime.CompilerServices.MethodImplOptions.NoInlining)>
+    Private Sub JoinDpiHandlers()
+        AddHandler DpiChanged, AddressOf MainForm_DpiChanged
+        AddHandler DpiChangedAfterParent, AddressOf MainForm_DpiChangedAfterParent
+        AddHandler DpiChangedBeforeParent, AddressOf MainForm_DpiChangedBeforeParent
     End Sub
 
     Public Sub FlashIcon(ByVal Handle As Integer, ByVal Flags As Integer) ' FLASH ICON IN TASK MANAGER
-        Dim fInfo As New FLASHWINFO
+        Dim fInfo As New FrmExcel.FLASHWINFO
         ' FlashWindowEx needs cbSize to hold the structure size before it reads the rest.
         fInfo.cbSize = Runtime.InteropServices.Marshal.SizeOf(fInfo)
         fInfo.hwnd = CType(Handle, IntPtr)
@@ -101,7 +113,7 @@ Partial Public Class MainForm
         FlashWindowEx(fInfo)
     End Sub
 
-    Private Declare Function FlashWindowEx Lib "user32.dll" (ByRef pfwi As FLASHWINFO) _
+    Private Declare Function FlashWindowEx Lib "user32.dll" (ByRef pfwi As FrmExcel.FLASHWINFO) _
                   As Integer
     Private Declare Function SetFocus Lib "user32.dll" (ByVal hwnd As Integer) As Integer
 

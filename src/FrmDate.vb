@@ -1,0 +1,3 @@
+Public Class FrmDate
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmFunction
+
+End Class
