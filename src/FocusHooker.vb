@@ -15,7 +15,14 @@ Public Class FocusHooker
         End Set
     End Property
 
+    ''' <summary>
+    ''' Mono's forms keep their active control when it is set to Nothing, so the control keeps the
+    ''' keys there; the form then previews them instead, and MainForm_KeyDown still leaves txtEval's
+    ''' keys alone.
+    ''' </summary>
     Private Sub hookedControl_GotFocus(sender As Object, e As EventArgs) Handles hookedControl.GotFocus
-        hookedControl.FindForm().ActiveControl = Nothing
+        Dim form As Form = hookedControl.FindForm()
+        form.ActiveControl = Nothing
+        If form.ActiveControl IsNot Nothing Then form.KeyPreview = True
     End Sub
 End Class
