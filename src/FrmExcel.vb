@@ -765,7 +765,6 @@ Public Class FrmExcel
                 End If
             ElseIf fColStr.Length = 3 Then
                 If fColStr.ElementAt(1) = "Z" Then
-                    arr = (fColStr & " ").ToArray
                     arr(0) = Chr(Asc(arr(0)) + 1)
                     arr(1) = "A"
                     arr(2) = "A"

@@ -73,6 +73,16 @@ Friend Module Ui
         Next
     End Sub
 
+    ''' <summary>Opens 통계쟁이 from MainForm's menu and adds the values through its entry box.</summary>
+    Friend Function OpenStatistics(main As MainForm, ParamArray values() As String) As FrmExcel
+        main.통계쟁이ToolStripMenuItem.PerformClick()
+        For Each value In values
+            Forms.FrmExcel.txtItem.Text = value
+            Forms.FrmExcel.btnAdd.PerformClick()
+        Next
+        Return Forms.FrmExcel
+    End Function
+
     ''' <summary>
     ''' Runs action and answers each modal dialog that it opens (message boxes and forms shown
     ''' with ShowDialog) with result, after inspect has seen it. Returns each dialog's message, or
@@ -112,6 +122,15 @@ Friend Module Ui
 
     Friend Sub KeyDown(control As Control, keyData As Keys)
         Raise(control, "OnKeyDown", New KeyEventArgs(keyData))
+    End Sub
+
+    ''' <summary>
+    ''' A key that reaches FrmExcel_KeyDown, as it does once Esc has taken the focus off the entry
+    ''' box. Mono keeps a control active there, so a button stands for none.
+    ''' </summary>
+    Friend Sub StatisticsKey(excel As FrmExcel, keyData As Keys)
+        excel.ActiveControl = excel.btnSettings
+        KeyDown(excel, keyData)
     End Sub
 
     Friend Function TextDrop(text As String) As DragEventArgs
