@@ -33,12 +33,11 @@ Module AppUpdating
     End Sub
 
     ''' <summary>
-    ''' Runs on the thread that started the worker. A failed check at start stays silent; the menu
-    ''' item 계산쟁이 업데이트 tells of it.
+    ''' Runs on the thread that started the worker, and shows FrmUpdate beside the calculator
+    ''' rather than holding it up. A failed check at start stays silent; the menu item 계산쟁이
+    ''' 업데이트 tells of it.
     ''' </summary>
     Private Sub AppUpdateWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles AppUpdateWorker.RunWorkerCompleted
-        If e.Error Is Nothing AndAlso IsNewer(e.Result, currentAppVersion) Then
-            If Application.OpenForms.OfType(Of FrmUpdate)().Any = False Then FrmUpdate.ShowDialog()
-        End If
+        If e.Error Is Nothing AndAlso IsNewer(e.Result, currentAppVersion) Then FrmUpdate.Show()
     End Sub
 End Module

@@ -115,12 +115,13 @@ Public Class CalculatorTests
 
     <Fact>
     Public Sub GammaCoversEachRange()
-        Dim main As New MainForm
-        Assert.Equal(24, main.Gamma(5))
-        Assert.Equal(Math.Sqrt(Math.PI), main.Gamma(0.5), 10)
-        Assert.Equal(-2 * Math.Sqrt(Math.PI), main.Gamma(-0.5), 10)
-        Assert.Equal(2.0397882081197447E+46, main.Gamma(40), 1.0E+34)
-        Assert.Equal(-Math.PI, main.Gamma(-40.5) * main.Gamma(41.5), 10)
+        Ui.Run(Sub(main)
+                   Assert.Equal(24, main.Gamma(5))
+                   Assert.Equal(Math.Sqrt(Math.PI), main.Gamma(0.5), 10)
+                   Assert.Equal(-2 * Math.Sqrt(Math.PI), main.Gamma(-0.5), 10)
+                   Assert.Equal(2.0397882081197447E+46, main.Gamma(40), 1.0E+34)
+                   Assert.Equal(-Math.PI, main.Gamma(-40.5) * main.Gamma(41.5), 10)
+               End Sub)
     End Sub
 
     <Fact>

@@ -222,7 +222,7 @@ Public Class StatisticsTests
     <InlineData("ABZ", "ACA")>
     <InlineData("AZZ", "BAA")>
     Public Sub NextColumnCarriesPastZ(column As String, nextColumn As String)
-        Assert.Equal(nextColumn, New FrmExcel().GetNextCol(column))
+        Ui.Run(Sub(main) Assert.Equal(nextColumn, Forms.FrmExcel.GetNextCol(column)))
     End Sub
 
 End Class

@@ -22,30 +22,51 @@ Friend Module Ui
         End Get
     End Property
 
+    Private ReadOnly work As New Concurrent.BlockingCollection(Of Action)
+    Private ReadOnly uiThread As Thread = StartUiThread()
+
     ''' <summary>
-    ''' Shows MainForm on a new UI thread and runs body there. The check for a newer version at
-    ''' start is off unless autoUpdate is set.
+    ''' Mono's Windows Forms hands the completions of background work to the first thread that
+    ''' made a control, so every test runs on this one UI thread.
+    ''' </summary>
+    Private Function StartUiThread() As Thread
+        Dim thread As New Thread(
+            Sub()
+                For Each item In work.GetConsumingEnumerable()
+                    item()
+                Next
+            End Sub) With {.IsBackground = True}
+        thread.SetApartmentState(ApartmentState.STA)
+        thread.Start()
+        Return thread
+    End Function
+
+    ''' <summary>
+    ''' Shows MainForm on the UI thread and runs body there; afterwards every default instance is
+    ''' disposed, so that the next test gets new ones. The check for a newer version at start is
+    ''' off unless autoUpdate is set.
     ''' </summary>
     Friend Sub Run(body As Action(Of MainForm), Optional autoUpdate As Boolean = False)
         Dim failure As Exception = Nothing
-        Dim thread As New Thread(
-            Sub()
-                Try
-                    Settings.AutoUpdate = autoUpdate
-                    Forms.MainForm.Show()
-                    Application.DoEvents()
-                    body(Forms.MainForm)
-                Catch ex As Exception
-                    failure = ex
-                Finally
-                    For Each form In Application.OpenForms.Cast(Of Form).ToList()
-                        form.Dispose()
-                    Next
-                End Try
-            End Sub)
-        thread.SetApartmentState(ApartmentState.STA)
-        thread.Start()
-        thread.Join()
+        Using done As New ManualResetEventSlim
+            work.Add(
+                Sub()
+                    Try
+                        Settings.AutoUpdate = autoUpdate
+                        Forms.MainForm.Show()
+                        Application.DoEvents()
+                        body(Forms.MainForm)
+                    Catch ex As Exception
+                        failure = ex
+                    Finally
+                        For Each field In GetType(MyProject.MyForms).GetFields(BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance)
+                            TryCast(field.GetValue(Forms), Form)?.Dispose()
+                        Next
+                        done.Set()
+                    End Try
+                End Sub)
+            done.Wait()
+        End Using
         If failure IsNot Nothing Then ExceptionDispatchInfo.Capture(failure).Throw()
     End Sub
 
