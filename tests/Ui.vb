@@ -43,8 +43,9 @@ Friend Module Ui
 
     ''' <summary>
     ''' Shows MainForm on the UI thread and runs body there; afterwards every default instance is
-    ''' disposed, so that the next test gets new ones. The check for a newer version at start is
-    ''' off unless autoUpdate is set.
+    ''' disposed, so that the next test gets new ones. MainForm starts as a later start of the
+    ''' program does, with no settings upgrade, so that a setting that a test sets is the one that
+    ''' its job reads. The check for a newer version at start is off unless autoUpdate is set.
     ''' </summary>
     Friend Sub Run(body As Action(Of MainForm), Optional autoUpdate As Boolean = False)
         Dim failure As Exception = Nothing
@@ -52,6 +53,7 @@ Friend Module Ui
             work.Add(
                 Sub()
                     Try
+                        Settings.RestorePrevSettings = False
                         Settings.AutoUpdate = autoUpdate
                         Forms.MainForm.Show()
                         Application.DoEvents()
