@@ -25,7 +25,9 @@ Public Class FrmPrivacy
     End Sub
 
     Private Function getSrc(url As String)
-        Return New StreamReader(DirectCast(DirectCast(WebRequest.Create(url), HttpWebRequest).GetResponse(), HttpWebResponse).GetResponseStream()).ReadToEnd()
+        Using response = DirectCast(DirectCast(WebRequest.Create(url), HttpWebRequest).GetResponse(), HttpWebResponse), reader As New StreamReader(response.GetResponseStream())
+            Return reader.ReadToEnd()
+        End Using
     End Function
 
 End Class

@@ -27,17 +27,24 @@ Public Class HelpTests
                              Answering(Sub() main.개인정보취급방침ToolStripMenuItem.PerformClick(),
                                        inspect:=Sub(dialog) shown.Add(Forms.FrmPrivacy.PrivacyTextBox.Text))
                          End Sub
-        Using server As New LocalServer("개인정보 취급 방침 본문")
+        Dim editions = {"개인정보 취급 방침 1", "개인정보 취급 방침 2", "개인정보 취급 방침 3", "개인정보 취급 방침 4"}
+        Using server As New LocalServer("")
             Settings.PrivacyUrl = server.Url & "privacy.txt"
-            Ui.Run(readPolicy)
+            ' Each opening asks the server again, so each shows what it serves at that moment.
+            Ui.Run(Sub(main)
+                       For Each edition In editions
+                           server.Text = edition
+                           readPolicy(main)
+                       Next
+                   End Sub)
         End Using
-        Assert.Equal("개인정보 취급 방침 본문", Settings.TermsOfUse)
+        Assert.Equal(editions, shown)
+        Assert.Equal("개인정보 취급 방침 4", Settings.TermsOfUse)
         Ui.Run(readPolicy)
         Settings.TermsOfUse = ""
         Ui.Run(readPolicy)
-        Assert.Equal("개인정보 취급 방침 본문", shown(0))
-        Assert.Equal("개인정보 취급 방침 본문", shown(1))
-        Assert.StartsWith("인터넷에 연결되어 있지 않거나", shown(2))
+        Assert.Equal("개인정보 취급 방침 4", shown(4))
+        Assert.StartsWith("인터넷에 연결되어 있지 않거나", shown(5))
     End Sub
 
     <Fact>
