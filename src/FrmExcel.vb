@@ -782,18 +782,17 @@ Public Class FrmExcel
 
     Private Sub btnDelete_Click(sender As Object, e As EventArgs) Handles btnDelete.Click
         Dim Enu As System.Collections.IEnumerator
-        Enu = ListBox1.SelectedIndices.GetEnumerator
+        Enu = ListBox1.SelectedIndices.Cast(Of Integer).OrderByDescending(Function(i) i).ToList().GetEnumerator
         ' This is taken before the loop, because the selection count drops to zero as the items
         ' are removed.
         DeletedItems = ListBox1.SelectedItems.Count
         ProgressBar1.Maximum = ListBox1.SelectedItems.Count
         ProgressBar1.Step = 1
-        ' Removing an item shifts the indices after it and changes SelectedIndices. So the
-        ' enumerator is fetched again after each removal, and it always yields the lowest index
-        ' still selected. The loop ends when no selected index is left.
+        ' Removing an item shifts the indices after it, and what stays selected then differs
+        ' between runtimes. So the selected indices are taken once, before the loop, and removed
+        ' from the highest down, where a removal moves none of the indices still to go.
         While Enu.MoveNext
             ListBox1.Items.RemoveAt(CInt(Enu.Current))
-            Enu = ListBox1.SelectedIndices.GetEnumerator
             ProgressBar1.PerformStep()
         End While
         ProgressBar1.Maximum = 0
