@@ -319,8 +319,9 @@ Partial Public Class MainForm
                     fCurValue = CDbl(txtResult.Text)
                 End If
             Else
-                ' No digits remain left of the point, so a leading "0" is supplied.
-                txtResult.Text = "0." & Strings.Right(tmpStr, CurPointPos)
+                ' No digits remain left of the point, so a leading "0" is supplied, and zeros fill
+                ' the places before the digits: 5 with 3 gives "0.005", and -5 with 2 gives "-0.05".
+                txtResult.Text = If(CurValue < 0, "-0.", "0.") & Strings.Right(StrDup(CInt(CurPointPos), "0"c) & Math.Abs(CurValue), CurPointPos)
                 fCurValue = CDbl(txtResult.Text)
             End If
         End If

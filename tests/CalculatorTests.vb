@@ -7,6 +7,9 @@ Public Class CalculatorTests
                    Assert.Equal("1,234.5", main.txtResult.Text)
                    main.한칸지우기ToolStripMenuItem.PerformClick()
                    Assert.Equal("1,234.", main.txtResult.Text)
+                   main.btnClear.PerformClick()
+                   Press(main, "0.05")
+                   Assert.Equal("0.05", main.txtResult.Text)
                End Sub)
     End Sub
 
