@@ -148,6 +148,9 @@ Partial Public Class MainForm
         If Strings.Right(sNumber, 1) = "." Then sNumber = Strings.Left(sNumber, Len(sNumber) - 1)
         If Base = 10 Then
             ChangeNumberBaseTo10 = CType(sNumber, Double)
+        ElseIf Strings.Left(sNumber, 1) = "-" Then
+            ' A minus sign stands before the digits of the magnitude, so "-1A" in base 16 gives -26.
+            ChangeNumberBaseTo10 = -ChangeNumberBaseTo10(Mid(sNumber, 2), Base)
         Else
             If InStr(sNumber, ".") = 0 Then
                 ChangeNumberBaseTo10 = _ChangeNumberBaseTo10(sNumber, Base)
@@ -199,6 +202,10 @@ Partial Public Class MainForm
         If Base = 10 Then
             ' In base 10 the Double is converted to text directly, without the digit loops.
             ChangeNumber10ToBase = dblNum
+        ElseIf dblNum < 0 Then
+            ' The digit loops take only positive numbers, so the sign is written before the
+            ' digits of the magnitude. For example, -26 in base 16 becomes "-1A".
+            ChangeNumber10ToBase = "-" & ChangeNumber10ToBase(-dblNum, Base)
         Else
             If Int(dblNum) = dblNum Then
                 ChangeNumber10ToBase = _ChangeNumber10ToBase(dblNum, Base)

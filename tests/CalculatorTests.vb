@@ -142,6 +142,11 @@ Public Class CalculatorTests
                    Assert.False(main.btnNum8.Enabled)
                    main.rbtnDEC.PerformClick()
                    Assert.Equal("26.", main.txtResult.Text)
+                   main.btnPlusMn.PerformClick()
+                   main.rbtnHEX.PerformClick()
+                   Assert.Equal("-1A.", main.txtResult.Text)
+                   main.rbtnDEC.PerformClick()
+                   Assert.Equal("-26.", main.txtResult.Text)
                End Sub)
     End Sub
 
