@@ -93,9 +93,9 @@ Partial Public Class MainForm
     Private Sub btnPerc_Click(sender As Object, e As EventArgs) Handles btnPerc.Click
         ' Percent is only defined against a pending left operand.
         If tOperator = OperatorType.OperatorNothing Then Exit Sub
-        ' Both operands are passed through Int first. For example, 200.9 and 15.5 give 200 * 0.15
-        ' = 30.
-        fCurValue = Int(fOldValue) * (Int(fCurValue) / 100)
+        ' The shown value is taken as a percentage of the left operand. For example, 200 and 15
+        ' give 200 * 0.15 = 30, and 50 and 12.5 give 6.25.
+        fCurValue = fOldValue * (fCurValue / 100)
         ApplyDouble()
         Record = Nothing
     End Sub

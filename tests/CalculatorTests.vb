@@ -82,6 +82,9 @@ Public Class CalculatorTests
                    main.btnClear.PerformClick()
                    Press(main, "200+15%")
                    Assert.Equal("30.", main.txtResult.Text)
+                   main.btnClear.PerformClick()
+                   Press(main, "50+12.5%")
+                   Assert.Equal("6.25", main.txtResult.Text)
                End Sub)
     End Sub
 
