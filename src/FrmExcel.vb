@@ -113,17 +113,17 @@ Public Class FrmExcel
     End Sub
 
     ''' <summary>
-    ''' Val reads the leading numeric part of the text, and the button is only enabled for numeric
-    ''' text (see txtItem_TextChanged). Enter reaches here through PerformClick, which does nothing
-    ''' while the button is disabled.
+    ''' CDbl reads the whole text, thousands separators included, as IsNumeric does: the button is
+    ''' only enabled for numeric text (see txtItem_TextChanged). Enter reaches here through
+    ''' PerformClick, which does nothing while the button is disabled.
     ''' </summary>
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles btnAdd.Click
-        txtItem.AutoCompleteCustomSource.Add(Val(txtItem.Text))
+        txtItem.AutoCompleteCustomSource.Add(CDbl(txtItem.Text))
         ' Every add path in this form stores a Double. Calculate and the Cast(Of Double) copies
         ' rely on that.
-        ListBox1.Items.Add(Val(txtItem.Text))
+        ListBox1.Items.Add(CDbl(txtItem.Text))
         ListBox1.TopIndex = ListBox1.Items.Count - 1
-        ToolStripStatusLabel1.Text = ("'" & Val(txtItem.Text) & "' 항목이 추가되었습니다.")
+        ToolStripStatusLabel1.Text = ("'" & CDbl(txtItem.Text) & "' 항목이 추가되었습니다.")
         txtItem.Text = Nothing
         ProgressBar1.Maximum = 0
         ProgressBar1.Value = 0

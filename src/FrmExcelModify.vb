@@ -12,7 +12,7 @@ Public Class FrmExcelModify
     ''' of FrmExcel, and recalculates the chosen statistic.
     ''' </summary>
     Private Sub OK_Button_Click(sender As Object, e As EventArgs) Handles OK_Button.Click
-        FrmExcel.ListBox1.Items(FrmExcel.ListBox1.SelectedIndex) = Val(TextBox1.Text)
+        FrmExcel.ListBox1.Items(FrmExcel.ListBox1.SelectedIndex) = CDbl(TextBox1.Text)
         FrmExcel.Calculate()
         DialogResult = DialogResult.OK
         Close()

@@ -13,6 +13,9 @@ Public Class StatisticsTests
                    Assert.Equal({2.0, 4.0}, excel.ListBox1.Items.Cast(Of Double))
                    Assert.Equal("총 데이터 개수 : 2", excel.ToolStripStatusLabel2.Text)
                    Assert.Equal("통계 결과 : 6", excel.lblResult.Text)
+                   excel.txtItem.Text = "1,234.5"
+                   excel.btnAdd.PerformClick()
+                   Assert.Equal(1234.5, excel.ListBox1.Items(2))
                End Sub)
     End Sub
 
@@ -115,11 +118,11 @@ Public Class StatisticsTests
                              inspect:=Sub(dialog)
                                           Forms.FrmExcelModify.TextBox1.Text = "x"
                                           Assert.False(Forms.FrmExcelModify.OK_Button.Enabled)
-                                          Forms.FrmExcelModify.TextBox1.Text = "10"
+                                          Forms.FrmExcelModify.TextBox1.Text = "1,000"
                                           Forms.FrmExcelModify.OK_Button.PerformClick()
                                       End Sub)
-                   Assert.Equal({10.0, 4.0}, excel.ListBox1.Items.Cast(Of Double))
-                   Assert.Equal("통계 결과 : 14", excel.lblResult.Text)
+                   Assert.Equal({1000.0, 4.0}, excel.ListBox1.Items.Cast(Of Double))
+                   Assert.Equal("통계 결과 : 1004", excel.lblResult.Text)
                End Sub)
     End Sub
 
