@@ -536,7 +536,7 @@ Public Class FrmExcel
     ''' Writes the list into a new workbook. The title goes into A1 and becomes the sheet name, "데이터
     ''' 목록" goes into B3, and the values run down from B4. A two-column block of the chosen summary
     ''' formulas is placed two columns further right. Any exception ends in the message box in the
-    ''' Catch.
+    ''' Catch, which quits the hidden Excel.
     ''' </summary>
     Private Sub btnExcel_Click(sender As Object, e As EventArgs) Handles btnExcel.Click
         Dim Count2 As Integer
@@ -732,11 +732,16 @@ Public Class FrmExcel
                 MicrosoftExcel.Range($"{B}3:{GetNextCol(B)}15").Value2 = set1Object
                 MicrosoftExcel.WindowState = Excel.XlWindowState.xlNormal
                 MicrosoftExcel.Visible = True
+                ' The shown workbook is the user's now, so this form lets go of it.
+                MicrosoftExcel = Nothing
                 ProgressBar1.Value = 0
                 ProgressBar1.Maximum = 0
                 ToolStripStatusLabel1.Text = "엑셀로 내보내기 작업을 성공적으로 완료했습니다."
             Catch ex As Exception
                 MessageBox.Show(ex.Message.ToString, caption:="통계쟁이", buttons:=MessageBoxButtons.OK, icon:=MessageBoxIcon.Error)
+                ' The Excel that this export started was never shown, so it is quit and released.
+                If MicrosoftExcel IsNot Nothing Then MicrosoftExcel.Quit()
+                MicrosoftExcel = Nothing
                 GC.Collect()
             End Try
         End If

@@ -3,6 +3,7 @@
 ' calls, and ExcelApplication, the class that CreateObject("Excel.Application") makes: one
 ' workbook of one sheet, whose cells Range writes, and which is printed to standard output (its
 ' name, then each row, cells tab-separated, formulas as their text) when Visible becomes True.
+' It counts the instances that run, as Excel's processes, until Quit ends one.
 Imports System.Globalization
 Imports System.Runtime.InteropServices
 Imports System.Text.RegularExpressions
@@ -23,6 +24,7 @@ Namespace Microsoft.Office.Interop.Excel
         ReadOnly Property Range(Cell1 As Object) As Range
         WriteOnly Property WindowState As XlWindowState
         WriteOnly Property Visible As Boolean
+        Sub Quit()
     End Interface
 
     Public Interface Workbooks
@@ -45,6 +47,20 @@ Namespace Microsoft.Office.Interop.Excel
         Implements Application, Workbooks, Sheets
 
         Private sheet As Worksheet
+
+        ''' <summary>
+        ''' How many Excel instances run: each that CreateObject starts runs until it is quit, as
+        ''' Excel's process does.
+        ''' </summary>
+        Public Shared Property Running As Integer
+
+        Public Sub New()
+            Running += 1
+        End Sub
+
+        Public Sub Quit() Implements Application.Quit
+            Running -= 1
+        End Sub
 
         Public ReadOnly Property Workbooks As Workbooks Implements Application.Workbooks
             Get

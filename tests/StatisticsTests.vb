@@ -175,7 +175,9 @@ Public Class StatisticsTests
                    Assert.Equal({"", "2", "", "합계", "=SUM(B4:B6)"}, rows(4).Split(ControlChars.Tab))
                    Assert.Equal({"", "", "", "최대값", "=MAX(B4:B6)"}, rows(15).Split(ControlChars.Tab))
                    excel.txtDataTitle.Text = "a/b"
+                   Dim running = Microsoft.Office.Interop.Excel.ExcelApplication.Running
                    Assert.Single(Answering(Sub() excel.btnExcel.PerformClick()))
+                   Assert.Equal(running, Microsoft.Office.Interop.Excel.ExcelApplication.Running)
                End Sub)
     End Sub
 
