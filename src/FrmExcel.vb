@@ -5,9 +5,9 @@ Imports Microsoft.Office.Interop
 Public Class FrmExcel
     Dim dpivalue As Double
     ''' <summary>
-    ''' These are read once while the form is constructed, and the DPI handlers below reuse them.
-    ''' They are strings that the size expressions convert back to numbers at run time. At 144 DPI,
-    ''' 466 * 144 / 96 = 699.
+    ''' These are read while the form is constructed, and the DPI handlers below set them to the
+    ''' DPI that the form has after a change. The size expressions convert them to numbers at run
+    ''' time. At 144 DPI, 466 * 144 / 96 = 699.
     ''' </summary>
     Dim g As Graphics = Me.CreateGraphics
     Dim dpiX = g.DpiX.ToString
@@ -93,6 +93,8 @@ Public Class FrmExcel
 
     Private Sub FrmExcel_DpiChanged(sender As Object, e As DpiChangedEventArgs)
         dpivalue = dpicalc(Me, 100)
+        dpiX = DeviceDpi
+        dpiY = DeviceDpi
         ToolStripStatusLabel1.Size = New Size(290 * dpiX / 96, 19 * dpiY / 96)
         ToolStripStatusLabel2.Size = New Size(174 * dpiX / 96, 19 * dpiY / 96)
         ListBox1.Size = New Size(309 * CDbl(dpiX / 96), 156 * CDbl(dpiY / 96))
@@ -100,6 +102,8 @@ Public Class FrmExcel
 
     Private Sub FrmExcel_DpiChangedAfterParent(sender As Object, e As EventArgs)
         dpivalue = dpicalc(Me, 100)
+        dpiX = DeviceDpi
+        dpiY = DeviceDpi
         ToolStripStatusLabel1.Size = New Size(290 * dpiX / 96, 19 * dpiY / 96)
         ToolStripStatusLabel2.Size = New Size(174 * dpiX / 96, 19 * dpiY / 96)
         ListBox1.Size = New Size(309 * CDbl(dpiX / 96), 156 * CDbl(dpiY / 96))
@@ -107,6 +111,8 @@ Public Class FrmExcel
 
     Private Sub FrmExcel_DpiChangedBeforeParent(sender As Object, e As EventArgs)
         dpivalue = dpicalc(Me, 100)
+        dpiX = DeviceDpi
+        dpiY = DeviceDpi
         ToolStripStatusLabel1.Size = New Size(290 * dpiX / 96, 19 * dpiY / 96)
         ToolStripStatusLabel2.Size = New Size(174 * dpiX / 96, 19 * dpiY / 96)
         ListBox1.Size = New Size(309 * CDbl(dpiX / 96), 156 * CDbl(dpiY / 96))

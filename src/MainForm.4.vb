@@ -373,7 +373,9 @@ Partial Public Class MainForm
         ClearSystemInfo()
     End Sub
     Private Sub MainForm_DpiChanged(sender As Object, e As DpiChangedEventArgs)
-        MenuStrip1.ImageScalingSize = New Size(MenuStrip1.ImageScalingSize.Width * dpiX / 96, MenuStrip1.ImageScalingSize.Height * dpiY / 96)
+        dpiX = DeviceDpi
+        dpiY = DeviceDpi
+        MenuStrip1.ImageScalingSize = New Size(16 * dpiX / 96, 16 * dpiY / 96)
         If 일반용ToolStripMenuItem.Checked = True Then
             dpivalue = GUIEffects.dpicalc(Me, 100)
             ' Scales layout from a 96 DPI design. At 144 DPI the factor is 1.5, so 482 x 364

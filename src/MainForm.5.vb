@@ -7,12 +7,14 @@ Partial Public Class MainForm
     'Windows Form 디자이너에 필요합니다.
 
     ''' <summary>
-    ''' The menu image size is scaled from its current value rather than from a fixed base, so the
-    ''' result depends on the size it had before this call.
+    ''' The DPI handlers take the DPI that the form now has, and scale the menu images from their
+    ''' 16-pixel design size, so that a change that raises more than one handler scales them once.
     ''' </summary>
     Private Sub MainForm_DpiChangedAfterParent(sender As Object, e As EventArgs)
+        dpiX = DeviceDpi
+        dpiY = DeviceDpi
         'setting scaling size for menustrip
-        MenuStrip1.ImageScalingSize = New Drawing.Size((MenuStrip1.ImageScalingSize.Width * dpiX) / 96, (MenuStrip1.ImageScalingSize.Height * dpiY) / 96)
+        MenuStrip1.ImageScalingSize = New Drawing.Size((16 * dpiX) / 96, (16 * dpiY) / 96)
         'check standard mode 
         If 일반용ToolStripMenuItem.Checked = True Then
             dpivalue = GUIEffects.dpicalc(Me, 100)
@@ -44,8 +46,10 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub MainForm_DpiChangedBeforeParent(sender As Object, e As EventArgs)
+        dpiX = DeviceDpi
+        dpiY = DeviceDpi
         'setting scaling size for menustrip
-        MenuStrip1.ImageScalingSize = New Drawing.Size((MenuStrip1.ImageScalingSize.Width * dpiX) / 96, (MenuStrip1.ImageScalingSize.Height * dpiY) / 96)
+        MenuStrip1.ImageScalingSize = New Drawing.Size((16 * dpiX) / 96, (16 * dpiY) / 96)
         'check standard mode 
         If 일반용ToolStripMenuItem.Checked = True Then
             dpivalue = GUIEffects.dpicalc(Me, 100)
