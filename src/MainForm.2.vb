@@ -42,6 +42,11 @@ Partial Public Class MainForm
             btnNumD.Enabled = False
             btnNumE.Enabled = False
             btnNumF.Enabled = False
+            If State = StateType.StateInError Then
+                ' The display holds a message, not a number, so it stays as it is until C or CE.
+                NumberBase = 2
+                Exit Sub
+            End If
             ' The text is read with the old NumberBase before NumberBase changes. Swapping
             ' these two lines would parse the digits in the wrong base.
             txtResult.Text = ChangeNumber10ToBase(ChangeNumberBaseTo10(txtResult.Text, NumberBase), 2)
@@ -71,6 +76,10 @@ Partial Public Class MainForm
             btnNumD.Enabled = False
             btnNumE.Enabled = False
             btnNumF.Enabled = False
+            If State = StateType.StateInError Then
+                NumberBase = 10
+                Exit Sub
+            End If
             txtResult.Text = CStr(ChangeNumberBaseTo10(txtResult.Text, NumberBase))
             NumberBase = 10
             ApplyDouble()
@@ -98,6 +107,10 @@ Partial Public Class MainForm
             btnNumD.Enabled = False
             btnNumE.Enabled = False
             btnNumF.Enabled = False
+            If State = StateType.StateInError Then
+                NumberBase = 8
+                Exit Sub
+            End If
             txtResult.Text = ChangeNumber10ToBase(ChangeNumberBaseTo10(txtResult.Text, NumberBase), 8)
             NumberBase = 8
             ApplyDouble()
@@ -125,6 +138,10 @@ Partial Public Class MainForm
             btnNumD.Enabled = True
             btnNumE.Enabled = True
             btnNumF.Enabled = True
+            If State = StateType.StateInError Then
+                NumberBase = 16
+                Exit Sub
+            End If
             txtResult.Text = ChangeNumber10ToBase(ChangeNumberBaseTo10(txtResult.Text, NumberBase), 16)
             NumberBase = 16
             ApplyDouble()
