@@ -66,6 +66,9 @@ Partial Public Class MainForm
             State = StateType.StateInError
             Exit Sub
         Catch ex As Exception
+            txtResult.Text = "<오류 : " & ex.Message & ">"
+            State = StateType.StateInError
+            Exit Sub
         End Try
         txtEval.AutoCompleteCustomSource.Add(txtEval.Text)
         ' And binds tighter than Or, so this reads (contains "N" and Record set) or (contains "n"
