@@ -351,6 +351,9 @@ Partial Public Class MainForm
     Public Function FormatComma(ByVal sNumeric As String, Optional ByVal CommaLen As Integer = 3) As String
         If UBound(Split(sNumeric, ".", 2)) <> 0 Then
             FormatComma = FormatComma(Split(sNumeric, ".", 2)(0), CommaLen) & "." & Split(sNumeric, ".", 2)(1)
+        ElseIf Strings.Left(sNumeric, 1) = "-" Then
+            ' The sign is no digit, so only the digits after it are grouped: "-123" stays as it is.
+            FormatComma = "-" & FormatComma(Mid(sNumeric, 2), CommaLen)
         ElseIf Len(sNumeric) <= CommaLen Then
             FormatComma = sNumeric
         Else
