@@ -890,14 +890,14 @@ Public Class FrmExcel
             MainForm.Record = Nothing
             MainForm.WindowState = FormWindowState.Normal
             MainForm.Select()
-            FlashIcon(MainForm.Handle, FLASHW_ALL Or FLASHW_TIMER)
+            FlashIcon(MainForm.Handle, FLASHW_ALL)
         Else
             MainForm.fCurValue = Mid(lblResult.Text, 8)
             MainForm.ApplyDouble()
             MainForm.Record = Nothing
             MainForm.WindowState = FormWindowState.Normal
             MainForm.Select()
-            FlashIcon(MainForm.Handle, FLASHW_ALL Or FLASHW_TIMER)
+            FlashIcon(MainForm.Handle, FLASHW_ALL)
         End If
     End Sub
 

@@ -227,8 +227,9 @@ Partial Public Class MainForm
         End If
         FrmFunction.Show()
         FrmFunction.Select()
-        ' 7 combines FLASHW_ALL (caption and taskbar button) with FLASHW_TIMER.
-        FlashIcon(FrmFunction.Handle, 7)
+        ' FLASHW_ALL flashes the caption and the taskbar button as often as FlashIcon's count says.
+        ' FLASHW_TIMER would flash on until FLASHW_STOP, which nothing sends.
+        FlashIcon(FrmFunction.Handle, FLASHW_ALL)
     End Sub
 
     Private Sub 통계쟁이ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 통계쟁이ToolStripMenuItem.Click
@@ -239,7 +240,7 @@ Partial Public Class MainForm
 
         FrmExcel.Show()
         FrmExcel.Select()
-        FlashIcon(FrmExcel.Handle, 7)
+        FlashIcon(FrmExcel.Handle, FLASHW_ALL)
     End Sub
 
     Private Sub 날짜쟁이ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 날짜쟁이ToolStripMenuItem.Click
@@ -250,6 +251,6 @@ Partial Public Class MainForm
 
         FrmDate.Show()
         FrmDate.Select()
-        FlashIcon(FrmDate.Handle, 7)
+        FlashIcon(FrmDate.Handle, FLASHW_ALL)
     End Sub
 End Class
