@@ -41,7 +41,7 @@ Module FeedbackMessage
     Private Function ErrorException(isEmail As Boolean)
         Return "< 예외 발생 시각 >" & newline &
             AppError.Time & newline & newline &
-            If(isEmail = True, "< 예외 오류 요약 >" & newline & AppError.Message.Replace("""""", "˝˝"),
+            If(isEmail = True, "< 예외 오류 요약 >" & newline & Uri.EscapeDataString(AppError.Message.Replace("""""", "˝˝")),
             "< 예외 오류 정보 >" & newline & AppError.Details) & newline & newline &
             "< 로그 기록 시각 >" & newline &
             DateTime.Now & newline & newline
@@ -62,7 +62,7 @@ Module FeedbackMessage
                 "논리 프로세서 : " & objWMI.NumberOfLogicalProcessors & newline &
                 "프로세서 최대 속도 : " & objWMI.MaxClockSpeed & " GHz" & newline &
                 ScreenBounds(newline) &
-                "화면 DPI : " & MainForm.CreateGraphics().DpiX.ToString & newline &
+                "화면 DPI : " & dpicalc(MainForm, 96).ToString & newline &
                 "총 가상 메모리: " & objWMI.TotalPhysicalMemory & " MB" & newline &
                 "Windows 설치 경로 : " & objWMI.WindowsDirectory & newline & newline
         End Get
