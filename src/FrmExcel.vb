@@ -917,10 +917,10 @@ Public Class FrmExcel
         ' a number is not taken as a command. Each Checked change recalculates through the
         ' CheckedChanged handlers.
         If Not ActiveControl Is Me.txtItem And Not ActiveControl Is Me.txtDataTitle Then
-            If e.KeyCode = Keys.S Then
+            If e.KeyCode = Keys.S And Not e.Control Then
                 rbtnSUM.Checked = True
             End If
-            If e.KeyCode = Keys.A Then
+            If e.KeyCode = Keys.A And Not e.Control Then
                 rbtnAve.Checked = True
             End If
             If e.KeyCode = Keys.D Then
@@ -929,7 +929,7 @@ Public Class FrmExcel
             If e.KeyCode = Keys.P And e.Control Then
                 rbtnSTDevP.Checked = True
             End If
-            If e.KeyCode = Keys.V Then
+            If e.KeyCode = Keys.V And Not e.Control Then
                 rbtnVar.Checked = True
             End If
             If e.KeyCode = Keys.V And e.Control Then
@@ -944,13 +944,13 @@ Public Class FrmExcel
             If e.KeyCode = Keys.M Then
                 rbtnMode.Checked = True
             End If
-            If e.KeyCode = Keys.I Then
+            If e.KeyCode = Keys.I And Not e.Control Then
                 rbtnMin.Checked = True
             End If
             If e.KeyCode = Keys.E Then
                 rbtnMed.Checked = True
             End If
-            If e.KeyCode = Keys.X Then
+            If e.KeyCode = Keys.X And Not e.Control Then
                 rbtnMax.Checked = True
             End If
             If e.KeyCode = Keys.Delete Then
@@ -1064,7 +1064,7 @@ Public Class FrmExcel
                 droppedText = droppedText.Substring(0, droppedText.IndexOf(vbNewLine))
             End If
             ' Accepts a single number as the whole text, e.g. "1,234.5", "-.5" or "2.5e+3".
-            If Regex.IsMatch(droppedText, "^[+-]?(\d+(,\d{3})*|)($|\.\d+($|[eE][+-]\d+))$") Then
+            If Regex.IsMatch(droppedText, "^[+-]?(\d+(,\d{3})*|(?=\.\d))($|\.\d+($|[eE][+-]\d+))$") Then
                 txtItem.Text = CDbl(droppedText)
                 txtItem.Select(txtItem.Text.Length + 1, 1)
                 Exit Sub
@@ -1076,7 +1076,7 @@ Public Class FrmExcel
             If droppedText.Contains(vbNewLine) Then
                 droppedText = droppedText.Substring(0, droppedText.IndexOf(vbNewLine))
             End If
-            If Regex.IsMatch(droppedText, "^[+-]?(\d+(,\d{3})*|)($|\.\d+($|[eE][+-]\d+))$") Then
+            If Regex.IsMatch(droppedText, "^[+-]?(\d+(,\d{3})*|(?=\.\d))($|\.\d+($|[eE][+-]\d+))$") Then
                 txtItem.Text = CDbl(droppedText)
                 txtItem.Select(txtItem.Text.Length + 1, 1)
             End If
