@@ -289,11 +289,13 @@ Partial Public Class MainForm
 
     Private Function getSrc(url As String)
         Dim request As HttpWebRequest = WebRequest.Create(url)
-        Dim response As HttpWebResponse = request.GetResponse()
-        Dim dataStream As Stream = response.GetResponseStream
-        Dim reader As New StreamReader(dataStream)
-        Dim responseFromServer As String = reader.ReadToEnd
-        Return responseFromServer
+        Using response As HttpWebResponse = request.GetResponse()
+            Dim dataStream As Stream = response.GetResponseStream
+            Using reader As New StreamReader(dataStream)
+                Dim responseFromServer As String = reader.ReadToEnd
+                Return responseFromServer
+            End Using
+        End Using
     End Function
 
     ''' <summary>
