@@ -189,12 +189,12 @@ Partial Public Class MainForm
                 FrmFunction.ToolStripStatusLabel1.Text = "'" & Val(b) & "' 를  x 에 대입하여 계산한 결과입니다."
             End If
         Else
-            If Val(b).ToString.EndsWith(0) = True Or
-                Val(b).ToString.EndsWith(1) = True Or
-                Val(b).ToString.EndsWith(3) = True Or
-                Val(b).ToString.EndsWith(6) = True Or
-                Val(b).ToString.EndsWith(7) = True Or
-                Val(b).ToString.EndsWith(8) = True Then
+            If Val(FrmFunction.txtEval.Text).ToString.EndsWith(0) = True Or
+                Val(FrmFunction.txtEval.Text).ToString.EndsWith(1) = True Or
+                Val(FrmFunction.txtEval.Text).ToString.EndsWith(3) = True Or
+                Val(FrmFunction.txtEval.Text).ToString.EndsWith(6) = True Or
+                Val(FrmFunction.txtEval.Text).ToString.EndsWith(7) = True Or
+                Val(FrmFunction.txtEval.Text).ToString.EndsWith(8) = True Then
                 FrmFunction.ToolStripStatusLabel1.Text = "'" & Val(FrmFunction.txtEval.Text) & "' 을  x 에 대입하여 계산한 결과입니다."
             Else
                 FrmFunction.ToolStripStatusLabel1.Text = "'" & Val(FrmFunction.txtEval.Text) & "' 를  x 에 대입하여 계산한 결과입니다."
