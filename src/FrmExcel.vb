@@ -55,6 +55,7 @@ Public Class FrmExcel
 
     Public Sub New()
         InitializeComponent()
+        g.Dispose()
         If GetType(Form).GetEvent("DpiChanged") IsNot Nothing Then JoinDpiHandlers()
     End Sub
 
@@ -914,8 +915,8 @@ Public Class FrmExcel
 
     Private Sub FrmExcel_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         ' Single-letter shortcuts apply only when neither text box has focus, so typing a title or
-        ' a number is not taken as a command. Each Checked change recalculates through the
-        ' CheckedChanged handlers.
+        ' a number is not taken as a command, and not with Ctrl, whose letters run the commands
+        ' below. Each Checked change recalculates through the CheckedChanged handlers.
         If Not ActiveControl Is Me.txtItem And Not ActiveControl Is Me.txtDataTitle Then
             If e.KeyCode = Keys.S And Not e.Control Then
                 rbtnSUM.Checked = True

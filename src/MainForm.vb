@@ -35,7 +35,7 @@ Partial Public Class MainForm
     Private dpivalue As Double
     ''' <summary>
     ''' The Graphics object is taken in a field initializer, so it runs before InitializeComponent
-    ''' in New.
+    ''' in New, which disposes of it once dpiX and dpiY are read.
     ''' </summary>
     Dim g As Graphics = CreateGraphics()
 
@@ -86,6 +86,7 @@ Partial Public Class MainForm
 
     Public Sub New()
         InitializeComponent()
+        g.Dispose()
         If GetType(Form).GetEvent("DpiChanged") IsNot Nothing Then JoinDpiHandlers()
     End Sub
 
