@@ -173,9 +173,10 @@ Partial Public Class MainForm
         If bIntPart = True Then
             Do While dblNum >= Base
                 _ChangeNumber10ToBase = Hex(dblNum Mod Base) & _ChangeNumber10ToBase
-                ' This uses integer division on the rounded value. For example, 26 in base 16
-                ' emits "A" and leaves 1, which the next line prepends to give "1A".
-                dblNum = CLng(dblNum) \ Base
+                ' The whole quotient is taken in Double, so a value beyond Long converts too. For
+                ' example, 26 in base 16 emits "A" and leaves 1, which the next line prepends to
+                ' give "1A".
+                dblNum = Int(dblNum / Base)
             Loop
             ' The final quotient is below Base, so it is one more digit. When it is zero it is not
             ' written, which avoids a leading zero.

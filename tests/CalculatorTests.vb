@@ -153,6 +153,10 @@ Public Class CalculatorTests
                    Assert.Equal("-1A.", main.txtResult.Text)
                    main.rbtnDEC.PerformClick()
                    Assert.Equal("-26.", main.txtResult.Text)
+                   main.btnClear.PerformClick()
+                   Press(main, "99999999999*999999999=")
+                   main.rbtnHEX.PerformClick()
+                   Assert.Equal("56BC75E15DEFE4000.", main.txtResult.Text)
                End Sub)
     End Sub
 
