@@ -124,7 +124,7 @@ Public Class FrmExcel
     ''' only enabled for numeric text (see txtItem_TextChanged). Enter reaches here through
     ''' PerformClick, which does nothing while the button is disabled.
     ''' </summary>
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles btnAdd.Click
+    Private Sub btnAdd_Click(sender As Object, e As EventArgs) Handles btnAdd.Click
         txtItem.AutoCompleteCustomSource.Add(CDbl(txtItem.Text))
         ' Every add path in this form stores a Double. Calculate and the Cast(Of Double) copies
         ' rely on that.
@@ -421,7 +421,7 @@ Public Class FrmExcel
                     arr(i) = ListBox1.Items.Item(i)
                 Next
                 Quicksort(arr, 0, (ListBox1.Items.Count - 1))
-                Dim minV As Double
+                Dim median As Double
                 'Array의 길이가 홀수인 경우
                 If arr.Length Mod 2 <> 0 Then
                     lblResult.Text = "통계 결과 : " & arr(arr.GetUpperBound(0) \ 2).ToString
@@ -431,8 +431,8 @@ Public Class FrmExcel
                     'Array의 길이가 짝수(2로 나누어 떨어짐)인 경우 중앙의 2개 값의 평균을 구한다.
                     first = arr(arr.Length \ 2)
                     second = arr((arr.Length \ 2) - 1)
-                    minV = (first + second) / 2
-                    lblResult.Text = "통계 결과 : " & minV.ToString
+                    median = (first + second) / 2
+                    lblResult.Text = "통계 결과 : " & median.ToString
                 End If
             End If
 
