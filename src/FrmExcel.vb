@@ -18,14 +18,13 @@ Public Class FrmExcel
     ''' </summary>
     Public Sub FlashIcon(ByVal Handle As Integer, ByVal Flags As Integer)
         Dim i As New FLASHWINFO
-        Dim retVal As Integer
         ' cbSize must hold the marshalled size of the structure.
         i.cbSize = Marshal.SizeOf(i)
         i.hwnd = Handle
         i.dwFlags = Flags
         i.dwTimeout = 500
         i.ucount = 3
-        retVal = FlashWindowEx(i)
+        FlashWindowEx(i)
     End Sub
     Private MicrosoftExcel As Microsoft.Office.Interop.Excel.Application
     Private DeletedItems As Integer
@@ -223,7 +222,6 @@ Public Class FrmExcel
             ' overwritten with 0 below.
             Dim i As Integer
             Dim fSum = 1.0#
-            fSum = 1.0#
             For i = 0 To (ListBox1.Items.Count - 1)
                 fSum *= ListBox1.Items(i)
             Next
@@ -745,7 +743,7 @@ Public Class FrmExcel
                 ProgressBar1.Maximum = 0
                 ToolStripStatusLabel1.Text = "엑셀로 내보내기 작업을 성공적으로 완료했습니다."
             Catch ex As Exception
-                MessageBox.Show(ex.Message.ToString, caption:="통계쟁이", buttons:=MessageBoxButtons.OK, icon:=MessageBoxIcon.Error)
+                MessageBox.Show(ex.Message, caption:="통계쟁이", buttons:=MessageBoxButtons.OK, icon:=MessageBoxIcon.Error)
                 ' The Excel that this export started was never shown, so it is quit and released.
                 If MicrosoftExcel IsNot Nothing Then MicrosoftExcel.Quit()
                 MicrosoftExcel = Nothing
@@ -830,7 +828,7 @@ Public Class FrmExcel
             Dim regexp As String = "[+-]?(\d+(,\d{3})*|(?=\.\d))((\.\d+([eE][+-]\d+)?)|)"
             Dim matches As System.Text.RegularExpressions.MatchCollection = _
                         System.Text.RegularExpressions.Regex.Matches( _
-                        My.Computer.Clipboard.GetText.ToString, regexp)
+                        My.Computer.Clipboard.GetText, regexp)
             Dim cursor As Integer = ListBox1.Items.Count
             ProgressBar1.Maximum = matches.Count
             ProgressBar1.Step = 1
@@ -882,7 +880,7 @@ Public Class FrmExcel
             Exit Sub
         End If
         If MainForm.tOperator <> OperatorType.OperatorNothing Then
-            MainForm.InputNumber(CStr(0.0#))
+            MainForm.InputNumber(0)
             ' Mid is 1-based and the prefix "통계 결과 : " is 8 characters long. So position 8 still
             ' holds the space before the number, while lblResult_MouseDown starts at 9 to get the
             ' bare number.
@@ -1005,7 +1003,7 @@ Public Class FrmExcel
                 Dim regexp As String = "[+-]?(\d+(,\d{3})*|(?=\.\d))((\.\d+([eE][+-]\d+)?)|)"
                 Dim matches As System.Text.RegularExpressions.MatchCollection = _
                             System.Text.RegularExpressions.Regex.Matches( _
-                            My.Computer.Clipboard.GetText.ToString, regexp)
+                            My.Computer.Clipboard.GetText, regexp)
                 Dim cursor As Integer = ListBox1.Items.Count
                 ProgressBar1.Maximum = matches.Count
                 ProgressBar1.Step = 1
@@ -1023,7 +1021,7 @@ Public Class FrmExcel
 
             If e.KeyCode = Keys.C And e.Control Then
                 ' The selected values are copied one per line.
-                Clipboard.SetText(String.Join(Environment.NewLine, System.Linq.Enumerable.ToArray(Of Double)(ListBox1.SelectedItems.Cast(Of Double))))
+                Clipboard.SetText(String.Join(Environment.NewLine, ListBox1.SelectedItems.Cast(Of Double).ToArray()))
             End If
         End If
 
@@ -1047,7 +1045,6 @@ Public Class FrmExcel
     End Sub
 
     Private Sub txtItem_DragEnter(sender As Object, e As DragEventArgs) Handles txtItem.DragEnter
-        Dim s As String() = e.Data.GetFormats()
         If e.Data.GetDataPresent(DataFormats.Text) Then
             e.Effect = DragDropEffects.Copy
         Else
@@ -1143,7 +1140,6 @@ Public Class FrmExcel
     ''' value.
     ''' </summary>
     Private Sub ListBox1_DragEnter(sender As Object, e As DragEventArgs) Handles ListBox1.DragEnter
-        Dim s As String() = e.Data.GetFormats()
         If e.Data.GetDataPresent(DataFormats.Text) Then
             e.Effect = DragDropEffects.Copy
         Else
@@ -1158,11 +1154,11 @@ Public Class FrmExcel
     Private Sub FrmExcel_MouseDown(sender As Object, e As MouseEventArgs) Handles Me.MouseDown
         If (e.Button = MouseButtons.Left And ListBox1.Items.Count <> 0) Then
             If ListBox1.SelectedItems.Count >= 2 Then
-                ListBox1.DoDragDrop(String.Join(Environment.NewLine, System.Linq.Enumerable.ToArray(Of Double)(ListBox1.SelectedItems.Cast(Of Double))), DragDropEffects.Copy)
+                ListBox1.DoDragDrop(String.Join(Environment.NewLine, ListBox1.SelectedItems.Cast(Of Double).ToArray()), DragDropEffects.Copy)
                 Exit Sub
             End If
             If ListBox1.SelectedItems.Count() = 1 Then ListBox1.DoDragDrop(ListBox1.SelectedItem.ToString, DragDropEffects.Copy)
-            If ListBox1.SelectedItems.Count() = 0 Then ListBox1.DoDragDrop(String.Join(Environment.NewLine, System.Linq.Enumerable.ToArray(Of Double)(ListBox1.Items.Cast(Of Double))), DragDropEffects.Copy)
+            If ListBox1.SelectedItems.Count() = 0 Then ListBox1.DoDragDrop(String.Join(Environment.NewLine, ListBox1.Items.Cast(Of Double).ToArray()), DragDropEffects.Copy)
         End If
         Exit Sub
 
@@ -1471,7 +1467,7 @@ Public Class FrmExcel
         Dim regexp As String = "[+-]?(\d+(,\d{3})*|(?=\.\d))((\.\d+([eE][+-]\d+)?)|)"
         Dim matches As System.Text.RegularExpressions.MatchCollection = _
                     System.Text.RegularExpressions.Regex.Matches( _
-                    My.Computer.Clipboard.GetText.ToString, regexp)
+                    My.Computer.Clipboard.GetText, regexp)
         Dim cursor As Integer = ListBox1.Items.Count
         ProgressBar1.Maximum = matches.Count
         ProgressBar1.Step = 1
@@ -1488,6 +1484,6 @@ Public Class FrmExcel
     End Sub
 
     Private Sub 복사ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 복사ToolStripMenuItem.Click
-        Clipboard.SetText(String.Join(Environment.NewLine, System.Linq.Enumerable.ToArray(Of Double)(ListBox1.SelectedItems.Cast(Of Double))))
+        Clipboard.SetText(String.Join(Environment.NewLine, ListBox1.SelectedItems.Cast(Of Double).ToArray()))
     End Sub
 End Class

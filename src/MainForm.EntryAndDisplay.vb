@@ -327,12 +327,12 @@ Partial Public Class MainForm
         Else
             If Len(tmpStr) > CurPointPos Then
                 If 천단위구분표시ToolStripMenuItem.Checked Then
-                    txtResult.Text = FormatComma(Strings.Left(CStr(CurValue), Len(tmpStr) - CurPointPos)) & "." & Strings.Right(tmpStr, CurPointPos)
+                    txtResult.Text = FormatComma(Strings.Left(tmpStr, Len(tmpStr) - CurPointPos)) & "." & Strings.Right(tmpStr, CurPointPos)
                     ' fCurValue is parsed from the ungrouped digits, not from the display,
                     ' which holds commas.
-                    fCurValue = CDbl(Strings.Left(CStr(CurValue), Len(tmpStr) - CurPointPos) & "." & Strings.Right(tmpStr, CurPointPos))
+                    fCurValue = CDbl(Strings.Left(tmpStr, Len(tmpStr) - CurPointPos) & "." & Strings.Right(tmpStr, CurPointPos))
                 Else
-                    txtResult.Text = Strings.Left(CStr(CurValue), Len(tmpStr) - CurPointPos) & "." & Strings.Right(tmpStr, CurPointPos)
+                    txtResult.Text = Strings.Left(tmpStr, Len(tmpStr) - CurPointPos) & "." & Strings.Right(tmpStr, CurPointPos)
                     fCurValue = CDbl(txtResult.Text)
                 End If
             Else

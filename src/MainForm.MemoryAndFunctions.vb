@@ -162,7 +162,6 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub txtResult_DragEnter(sender As Object, e As DragEventArgs) Handles txtResult.DragEnter
-        e.Data.GetFormats()
         If (e.Data.GetDataPresent(DataFormats.Text)) Then
             e.Effect = DragDropEffects.Copy
         Else
@@ -324,9 +323,8 @@ Partial Public Class MainForm
         Record = Nothing
     End Sub
     Private Sub btnExp_Click(sender As Object, e As EventArgs) Handles btnExp.Click
-        Dim fInputValue = fCurValue
         ' Math.Exp returns positive infinity for inputs above about 709.78.
-        fCurValue = Math.Exp(fInputValue)
+        fCurValue = Math.Exp(fCurValue)
         ApplyDouble()
         Record = Nothing
     End Sub
@@ -346,7 +344,7 @@ Partial Public Class MainForm
         NumberOfCores = String.Format("{0} : {1}", "프로세서 코어", mySystemInfo.NumberOfCores)
         NumberOfLogicalProcessors = String.Format("{0} : {1}", "논리 프로세서", mySystemInfo.NumberOfLogicalProcessors)
         MaxClockSpeed = String.Format("{0} : {1}GHz", "프로세서 최대 속도", mySystemInfo.MaxClockSpeed)
-        TotalPhysicalMemory = String.Format("{0} : {1}MB", "총 가상 메모리", mySystemInfo.TotalPhysicalMemory.ToString)
+        TotalPhysicalMemory = String.Format("{0} : {1}MB", "총 가상 메모리", mySystemInfo.TotalPhysicalMemory)
         WindowsDirectory = String.Format("{0} : {1}", "Windows 설치 경로", mySystemInfo.WindowsDirectory)
         mySystemInfo = Nothing
     End Sub

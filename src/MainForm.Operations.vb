@@ -30,30 +30,30 @@ Partial Public Class MainForm
             Else
                 N = CStr(RES) + "."
             End If
-            fCurValue = CDbl(RES)
+            fCurValue = RES
             CurValue = MakeStringFromDouble(fCurValue, CurPointPos)
             RE = Nothing
             If rbtnBIN.Checked = True Then
                 txtResult.Text = ChangeNumber10ToBase(ChangeNumberBaseTo10(N, NumberBase), 2)
-                If InStr(N, ".") = 0 Then N = CStr(N) + "."
+                If InStr(N, ".") = 0 Then N = N + "."
                 NumberBase = 2
                 ApplyDouble()
             End If
             If rbtnDEC.Checked = True Then
                 txtResult.Text = CStr(ChangeNumberBaseTo10(N, NumberBase))
-                If InStr(N, ".") = 0 Then N = CStr(N) + "."
+                If InStr(N, ".") = 0 Then N = N + "."
                 NumberBase = 10
                 ApplyDouble()
             End If
             If rbtnOCT.Checked = True Then
                 txtResult.Text = ChangeNumber10ToBase(ChangeNumberBaseTo10(N, NumberBase), 8)
-                If InStr(N, ".") = 0 Then N = CStr(N) + "."
+                If InStr(N, ".") = 0 Then N = N + "."
                 NumberBase = 8
                 ApplyDouble()
             End If
             If rbtnHEX.Checked = True Then
                 txtResult.Text = ChangeNumber10ToBase(ChangeNumberBaseTo10(N, NumberBase), 16)
-                If InStr(N, ".") = 0 Then N = CStr(N) + "."
+                If InStr(N, ".") = 0 Then N = N + "."
                 NumberBase = 16
                 ApplyDouble()
             End If
