@@ -904,7 +904,6 @@ Public Class FrmExcel
         ' Position 9 is the first character after the 8-character prefix, so only the number is
         ' dragged out.
         lblResult.DoDragDrop(Mid(lblResult.Text, 9), DragDropEffects.Copy)
-        Exit Sub
     End Sub
 
     Private Sub btnSettings_Click(sender As Object, e As EventArgs) Handles btnSettings.Click
@@ -1160,8 +1159,6 @@ Public Class FrmExcel
             If ListBox1.SelectedItems.Count() = 1 Then ListBox1.DoDragDrop(ListBox1.SelectedItem.ToString, DragDropEffects.Copy)
             If ListBox1.SelectedItems.Count() = 0 Then ListBox1.DoDragDrop(String.Join(Environment.NewLine, ListBox1.Items.Cast(Of Double).ToArray()), DragDropEffects.Copy)
         End If
-        Exit Sub
-
     End Sub
 
     Private Sub txtDataTitle_MouseClick(sender As Object, e As MouseEventArgs) Handles txtDataTitle.MouseClick
@@ -1183,7 +1180,6 @@ Public Class FrmExcel
     Private Sub txtDataTitle_LostFocus(sender As Object, e As EventArgs) Handles txtDataTitle.LostFocus
         If String.IsNullOrWhiteSpace(txtDataTitle.Text) Then
             txtDataTitle.Text = "제목 없는 데이터"
-            Exit Sub
         End If
     End Sub
 
@@ -1198,14 +1194,12 @@ Public Class FrmExcel
             Exit Sub
         End If
         txtDataTitle.SelectAll()
-        Exit Sub
     End Sub
 
     Private Sub txtDataTitle_Leave(sender As Object, e As EventArgs) Handles txtDataTitle.Leave
         If String.IsNullOrWhiteSpace(txtDataTitle.Text) Then
             txtDataTitle.Text = "제목 없는 데이터"
         End If
-        Exit Sub
     End Sub
 
     ''' <summary>

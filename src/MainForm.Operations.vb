@@ -468,7 +468,6 @@ Partial Public Class MainForm
             QQ = 0.0714304917030273 + X * QQ
             QQ = 1 + X * QQ
             Gamma = Z * PP / QQ
-            Exit Function
         End If
     End Function
 
